@@ -43,7 +43,7 @@ Partial Class Form1
         Me.VScrollBarRed.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.VScrollBarRed.Location = New System.Drawing.Point(9, 50)
-        Me.VScrollBarRed.Maximum = 255
+        Me.VScrollBarRed.Maximum = 264
         Me.VScrollBarRed.Name = "VScrollBarRed"
         Me.VScrollBarRed.Size = New System.Drawing.Size(45, 366)
         Me.VScrollBarRed.TabIndex = 2
@@ -68,7 +68,7 @@ Partial Class Form1
         Me.VScrollBarGreen.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.VScrollBarGreen.Location = New System.Drawing.Point(59, 50)
-        Me.VScrollBarGreen.Maximum = 255
+        Me.VScrollBarGreen.Maximum = 264
         Me.VScrollBarGreen.Name = "VScrollBarGreen"
         Me.VScrollBarGreen.Size = New System.Drawing.Size(45, 366)
         Me.VScrollBarGreen.TabIndex = 4
@@ -79,7 +79,7 @@ Partial Class Form1
         Me.VScrollBarBlue.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.VScrollBarBlue.Location = New System.Drawing.Point(109, 50)
-        Me.VScrollBarBlue.Maximum = 255
+        Me.VScrollBarBlue.Maximum = 264
         Me.VScrollBarBlue.Name = "VScrollBarBlue"
         Me.VScrollBarBlue.Size = New System.Drawing.Size(45, 366)
         Me.VScrollBarBlue.TabIndex = 5

@@ -43,8 +43,9 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Restore the window first so the saved width and height are the windowed size, not the
-        ' screen size.
+        ' Restore the window first so the saved position, width and height are the windowed ones,
+        ' not the minimized or screen ones.
+        If Me.WindowState = FormWindowState.Minimized Then Me.WindowState = FormWindowState.Normal
         If FormFull Then ToggleFullScreen() 'convert back to window view
         'Save window size to settings
         My.Settings.WindowWidth = Me.Width
@@ -60,12 +61,12 @@ Public Class Form1
     Private Sub ToggleFullScreen()
         If Not FormFull Then
             'Mode to Full screen
-            Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None 'remove window definition
-            ' Saved before the move so the windowed bounds can be restored.
+            ' Saved before the border goes and before the move so the windowed bounds can be restored.
             FormTopSave = Me.Top 'save window position and size
             FormLeftSave = Me.Left
             FormWidthSave = Me.Width
             FormHeightSave = Me.Height
+            Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None 'remove window definition
             Me.Top = 0
             Me.Left = 0
             ' Covers the primary screen only.

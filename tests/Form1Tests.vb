@@ -3,7 +3,6 @@ Public Class Form1Tests
 
     Public Sub New()
         My.Settings.Reset()
-        ' Mono pulls a bar value above 246 down when the bar is laid out; these stay below it.
         My.Settings.Red = 10
         My.Settings.Green = 20
         My.Settings.Blue = 30
@@ -56,6 +55,10 @@ Public Class Form1Tests
             form.VScrollBarGreen.Value = 100
             Assert.Equal(Color.FromArgb(10, 100, 30).ToArgb(), form.BackColor.ToArgb())
             Assert.EndsWith(" RGB (10,100,30)", form.Text)
+            ' Full brightness stays: Mono pulls a value down to the bar's reachable end on a resize.
+            form.VScrollBarBlue.Value = 255
+            form.Size = New Size(400, 300)
+            Assert.EndsWith(" RGB (10,100,255)", form.Text)
         End Using
     End Sub
 
