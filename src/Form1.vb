@@ -151,8 +151,7 @@ Public Class Form1
         End If
     End Sub
     Private Sub ChangeBrightness()
-        Dim col As Color = Color.FromArgb(R, G, B)
-        Me.BackColor = col
+        Me.BackColor = Color.FromArgb(R, G, B)
         Me.Text = Title & " RGB (" & R & "," & G & "," & B & ")"
     End Sub
 
